@@ -56,7 +56,7 @@ Public Class player
         Dim hours As Integer = Int(seconds / 3600)
         Dim minutes As Integer = Int(seconds / 60) - (hours * 60)
         Dim seconds2 As Integer = Int(seconds) - (minutes * 60) - (hours * 3600)
-        Dim thousandths As Integer = (seconds - Int(seconds)) * 1000
+        Dim thousandths As Integer = Int((seconds - Int(seconds)) * 1000)
         Dim output As String = ""
         If sign Then output = "-"
         output += textlength(hours, 2) + ":" + textlength(minutes, 2) + ":" + textlength(seconds2, 2) + IIf(showthousandths, ":" & textlength(thousandths, 3), "")
@@ -64,15 +64,13 @@ Public Class player
     End Function
 
     ''' <summary>
-    ''' Pads with leading zeros up to length, then keeps only the first length characters, so a
-    ''' value with more digits loses its trailing ones.
+    ''' Pads with leading zeros up to length; a value with more digits is kept whole.
     ''' </summary>
     Function textlength(input As Double, length As Integer) As String
         Dim output As String = input
         While Len(output) < length
             output = "0" & output
         End While
-        output = Mid(output, 1, length)
         Return output
     End Function
 
