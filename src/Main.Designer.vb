@@ -22,132 +22,84 @@ Partial Class Main
     'Ne la modifiez pas à l'aide de l'éditeur de code.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.VideosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AddVideosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.EditOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PlaylistModeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PlayerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FullscreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.TemporaryBlackScreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PlayerAlwaysOnTopToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PlayerBorderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StopOnLastImageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PreloadVideosWhenLoadedToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ViewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ShowThousandthsOfSecondToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RemainingScreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.MenuStrip1 = New MenuStrip()
+        Me.VideosToolStripMenuItem = New ToolStripMenuItem()
+        Me.AddVideosToolStripMenuItem = New ToolStripMenuItem()
+        Me.EditOrderToolStripMenuItem = New ToolStripMenuItem()
+        Me.PlaylistModeToolStripMenuItem = New ToolStripMenuItem()
+        Me.PlayerToolStripMenuItem = New ToolStripMenuItem()
+        Me.FullscreenToolStripMenuItem = New ToolStripMenuItem()
+        Me.TemporaryBlackScreenToolStripMenuItem = New ToolStripMenuItem()
+        Me.PlayerAlwaysOnTopToolStripMenuItem = New ToolStripMenuItem()
+        Me.PlayerBorderToolStripMenuItem = New ToolStripMenuItem()
+        Me.StopOnLastImageToolStripMenuItem = New ToolStripMenuItem()
+        Me.PreloadVideosWhenLoadedToolStripMenuItem = New ToolStripMenuItem()
+        Me.ViewToolStripMenuItem = New ToolStripMenuItem()
+        Me.ShowThousandthsOfSecondToolStripMenuItem = New ToolStripMenuItem()
+        Me.RemainingScreenToolStripMenuItem = New ToolStripMenuItem()
+        Me.Panel1 = New Panel()
         Me.AxWindowsMediaPlayer1 = New AxWMPLib.AxWindowsMediaPlayer()
-        Me.Label5 = New System.Windows.Forms.Label()
-        Me.Label1 = New System.Windows.Forms.Label()
-        Me.Label14 = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.Button3 = New System.Windows.Forms.Button()
-        Me.TrackBar1 = New System.Windows.Forms.TrackBar()
-        Me.TrackBar2 = New System.Windows.Forms.TrackBar()
-        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Label5 = New Label()
+        Me.Label1 = New Label()
+        Me.Label14 = New Label()
+        Me.Button1 = New Button()
+        Me.Button2 = New Button()
+        Me.Button3 = New Button()
+        Me.TrackBar1 = New TrackBar()
+        Me.TrackBar2 = New TrackBar()
+        Me.TableLayoutPanel1 = New TableLayoutPanel()
         Me.MenuStrip1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         CType(Me.AxWindowsMediaPlayer1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TrackBar1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TrackBar2, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
-        '
-        'MenuStrip1
-        '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VideosToolStripMenuItem, Me.PlayerToolStripMenuItem, Me.ViewToolStripMenuItem})
-        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Items.AddRange(New ToolStripItem() {Me.VideosToolStripMenuItem, Me.PlayerToolStripMenuItem, Me.ViewToolStripMenuItem})
+        Me.MenuStrip1.Location = New Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
-        Me.MenuStrip1.Size = New System.Drawing.Size(800, 24)
+        Me.MenuStrip1.Size = New Size(800, 24)
         Me.MenuStrip1.TabIndex = 0
-        '
-        'VideosToolStripMenuItem
-        '
-        Me.VideosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddVideosToolStripMenuItem, Me.EditOrderToolStripMenuItem, Me.PlaylistModeToolStripMenuItem})
+        Me.VideosToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {Me.AddVideosToolStripMenuItem, Me.EditOrderToolStripMenuItem, Me.PlaylistModeToolStripMenuItem})
         Me.VideosToolStripMenuItem.Name = "VideosToolStripMenuItem"
         Me.VideosToolStripMenuItem.Text = "Videos"
-        '
-        'AddVideosToolStripMenuItem
-        '
         Me.AddVideosToolStripMenuItem.Name = "AddVideosToolStripMenuItem"
         Me.AddVideosToolStripMenuItem.Text = "Add videos..."
-        '
-        'EditOrderToolStripMenuItem
-        '
         Me.EditOrderToolStripMenuItem.Name = "EditOrderToolStripMenuItem"
         Me.EditOrderToolStripMenuItem.Text = "Edit order..."
-        '
-        'PlaylistModeToolStripMenuItem
-        '
         Me.PlaylistModeToolStripMenuItem.CheckOnClick = True
         Me.PlaylistModeToolStripMenuItem.Name = "PlaylistModeToolStripMenuItem"
         Me.PlaylistModeToolStripMenuItem.Text = "Playlist mode"
-        '
-        'PlayerToolStripMenuItem
-        '
-        Me.PlayerToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FullscreenToolStripMenuItem, Me.TemporaryBlackScreenToolStripMenuItem, Me.PlayerAlwaysOnTopToolStripMenuItem, Me.PlayerBorderToolStripMenuItem, Me.StopOnLastImageToolStripMenuItem, Me.PreloadVideosWhenLoadedToolStripMenuItem})
+        Me.PlayerToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {Me.FullscreenToolStripMenuItem, Me.TemporaryBlackScreenToolStripMenuItem, Me.PlayerAlwaysOnTopToolStripMenuItem, Me.PlayerBorderToolStripMenuItem, Me.StopOnLastImageToolStripMenuItem, Me.PreloadVideosWhenLoadedToolStripMenuItem})
         Me.PlayerToolStripMenuItem.Name = "PlayerToolStripMenuItem"
         Me.PlayerToolStripMenuItem.Text = "Player"
-        '
-        'FullscreenToolStripMenuItem
-        '
         Me.FullscreenToolStripMenuItem.CheckOnClick = True
         Me.FullscreenToolStripMenuItem.Name = "FullscreenToolStripMenuItem"
         Me.FullscreenToolStripMenuItem.Text = "Fullscreen"
-        '
-        'TemporaryBlackScreenToolStripMenuItem
-        '
         Me.TemporaryBlackScreenToolStripMenuItem.CheckOnClick = True
         Me.TemporaryBlackScreenToolStripMenuItem.Name = "TemporaryBlackScreenToolStripMenuItem"
         Me.TemporaryBlackScreenToolStripMenuItem.Text = "Temporary black screen"
-        '
-        'PlayerAlwaysOnTopToolStripMenuItem
-        '
         Me.PlayerAlwaysOnTopToolStripMenuItem.CheckOnClick = True
         Me.PlayerAlwaysOnTopToolStripMenuItem.Name = "PlayerAlwaysOnTopToolStripMenuItem"
         Me.PlayerAlwaysOnTopToolStripMenuItem.Text = "Player always on top"
-        '
-        'PlayerBorderToolStripMenuItem
-        '
         Me.PlayerBorderToolStripMenuItem.CheckOnClick = True
         Me.PlayerBorderToolStripMenuItem.Name = "PlayerBorderToolStripMenuItem"
         Me.PlayerBorderToolStripMenuItem.Text = "Player border"
-        '
-        'StopOnLastImageToolStripMenuItem
-        '
         Me.StopOnLastImageToolStripMenuItem.CheckOnClick = True
         Me.StopOnLastImageToolStripMenuItem.Name = "StopOnLastImageToolStripMenuItem"
         Me.StopOnLastImageToolStripMenuItem.Text = "Stop on last image"
-        '
-        'PreloadVideosWhenLoadedToolStripMenuItem
-        '
         Me.PreloadVideosWhenLoadedToolStripMenuItem.CheckOnClick = True
         Me.PreloadVideosWhenLoadedToolStripMenuItem.Name = "PreloadVideosWhenLoadedToolStripMenuItem"
         Me.PreloadVideosWhenLoadedToolStripMenuItem.Text = "Preload videos when loaded"
-        '
-        'ViewToolStripMenuItem
-        '
-        Me.ViewToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowThousandthsOfSecondToolStripMenuItem, Me.RemainingScreenToolStripMenuItem})
+        Me.ViewToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {Me.ShowThousandthsOfSecondToolStripMenuItem, Me.RemainingScreenToolStripMenuItem})
         Me.ViewToolStripMenuItem.Name = "ViewToolStripMenuItem"
         Me.ViewToolStripMenuItem.Text = "View"
-        '
-        'ShowThousandthsOfSecondToolStripMenuItem
-        '
         Me.ShowThousandthsOfSecondToolStripMenuItem.CheckOnClick = True
         Me.ShowThousandthsOfSecondToolStripMenuItem.Name = "ShowThousandthsOfSecondToolStripMenuItem"
         Me.ShowThousandthsOfSecondToolStripMenuItem.Text = "Show thousandths of second"
-        '
-        'RemainingScreenToolStripMenuItem
-        '
         Me.RemainingScreenToolStripMenuItem.CheckOnClick = True
         Me.RemainingScreenToolStripMenuItem.Name = "RemainingScreenToolStripMenuItem"
         Me.RemainingScreenToolStripMenuItem.Text = "Remaining screen"
-        '
-        'Panel1
-        '
-        Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
+        Me.Panel1.BackColor = Color.FromArgb(32, 32, 32)
         Me.Panel1.Controls.Add(Me.AxWindowsMediaPlayer1)
         Me.Panel1.Controls.Add(Me.Label5)
         Me.Panel1.Controls.Add(Me.Label1)
@@ -157,110 +109,77 @@ Partial Class Main
         Me.Panel1.Controls.Add(Me.Button3)
         Me.Panel1.Controls.Add(Me.TrackBar1)
         Me.Panel1.Controls.Add(Me.TrackBar2)
-        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel1.Location = New System.Drawing.Point(0, 24)
+        Me.Panel1.Dock = DockStyle.Top
+        Me.Panel1.Location = New Point(0, 24)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(800, 170)
+        Me.Panel1.Size = New Size(800, 170)
         Me.Panel1.TabIndex = 1
-        '
-        'AxWindowsMediaPlayer1
-        '
-        Me.AxWindowsMediaPlayer1.Location = New System.Drawing.Point(3, 3)
+        Me.AxWindowsMediaPlayer1.Location = New Point(3, 3)
         Me.AxWindowsMediaPlayer1.Name = "AxWindowsMediaPlayer1"
-        Me.AxWindowsMediaPlayer1.Size = New System.Drawing.Size(288, 162)
+        Me.AxWindowsMediaPlayer1.Size = New Size(288, 162)
         Me.AxWindowsMediaPlayer1.TabIndex = 0
-        '
-        'Label5
-        '
-        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!)
-        Me.Label5.ForeColor = System.Drawing.Color.White
-        Me.Label5.Location = New System.Drawing.Point(300, 5)
+        Me.Label5.Font = New Font("Microsoft Sans Serif", 16.0!)
+        Me.Label5.ForeColor = Color.White
+        Me.Label5.Location = New Point(300, 5)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(250, 30)
+        Me.Label5.Size = New Size(250, 30)
         Me.Label5.Text = "00:00:00"
-        '
-        'Label1
-        '
-        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 26.0!, System.Drawing.FontStyle.Bold)
-        Me.Label1.ForeColor = System.Drawing.Color.White
-        Me.Label1.Location = New System.Drawing.Point(300, 38)
+        Me.Label1.Font = New Font("Microsoft Sans Serif", 26.0!, FontStyle.Bold)
+        Me.Label1.ForeColor = Color.White
+        Me.Label1.Location = New Point(300, 38)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(250, 45)
+        Me.Label1.Size = New Size(250, 45)
         Me.Label1.Text = "00:00:00"
-        '
-        'Label14
-        '
-        Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!)
-        Me.Label14.ForeColor = System.Drawing.Color.Silver
-        Me.Label14.Location = New System.Drawing.Point(300, 88)
+        Me.Label14.Font = New Font("Microsoft Sans Serif", 9.75!)
+        Me.Label14.ForeColor = Color.Silver
+        Me.Label14.Location = New Point(300, 88)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(250, 20)
+        Me.Label14.Size = New Size(250, 20)
         Me.Label14.Text = ""
-        '
-        'Button1
-        '
-        Me.Button1.Location = New System.Drawing.Point(560, 10)
+        Me.Button1.Location = New Point(560, 10)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
+        Me.Button1.Size = New Size(75, 23)
         Me.Button1.TabIndex = 1
         Me.Button1.Text = "Play"
         Me.Button1.UseVisualStyleBackColor = True
-        '
-        'Button2
-        '
-        Me.Button2.Location = New System.Drawing.Point(640, 10)
+        Me.Button2.Location = New Point(640, 10)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
+        Me.Button2.Size = New Size(75, 23)
         Me.Button2.TabIndex = 2
         Me.Button2.Text = "Pause"
         Me.Button2.UseVisualStyleBackColor = True
-        '
-        'Button3
-        '
-        Me.Button3.Location = New System.Drawing.Point(720, 10)
+        Me.Button3.Location = New Point(720, 10)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(75, 23)
+        Me.Button3.Size = New Size(75, 23)
         Me.Button3.TabIndex = 3
         Me.Button3.Text = "Stop"
         Me.Button3.UseVisualStyleBackColor = True
-        '
-        'TrackBar1
-        '
-        Me.TrackBar1.Location = New System.Drawing.Point(560, 45)
+        Me.TrackBar1.Location = New Point(560, 45)
         Me.TrackBar1.Maximum = 100
         Me.TrackBar1.Name = "TrackBar1"
-        Me.TrackBar1.Size = New System.Drawing.Size(235, 45)
+        Me.TrackBar1.Size = New Size(235, 45)
         Me.TrackBar1.TabIndex = 4
         Me.TrackBar1.TickFrequency = 10
-        '
-        'TrackBar2
-        '
-        Me.TrackBar2.Location = New System.Drawing.Point(300, 118)
+        Me.TrackBar2.Location = New Point(300, 118)
         Me.TrackBar2.Name = "TrackBar2"
-        Me.TrackBar2.Size = New System.Drawing.Size(495, 45)
+        Me.TrackBar2.Size = New Size(495, 45)
         Me.TrackBar2.TabIndex = 5
-        Me.TrackBar2.TickStyle = System.Windows.Forms.TickStyle.None
-        '
-        'TableLayoutPanel1
-        '
+        Me.TrackBar2.TickStyle = TickStyle.None
         Me.TableLayoutPanel1.AutoScroll = True
         Me.TableLayoutPanel1.ColumnCount = 5
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 194)
+        Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel1.Dock = DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New Point(0, 194)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(800, 406)
+        Me.TableLayoutPanel1.Size = New Size(800, 406)
         Me.TableLayoutPanel1.TabIndex = 2
-        '
-        'Main
-        '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(800, 600)
+        Me.AutoScaleDimensions = New SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = AutoScaleMode.Font
+        Me.ClientSize = New Size(800, 600)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.MenuStrip1)

@@ -7,6 +7,6 @@ Public Class SecondsToHmsTests
     <InlineData(0.9995, True, "00:00:00:999")>
     <InlineData(360000, False, "100:00:00")>
     Sub SplitsSecondsIntoPaddedFields(seconds As Double, thousandths As Boolean, expected As String)
-        Assert.Equal(expected, New player().secondstohms(seconds, thousandths))
+        Run(Sub() Assert.Equal(expected, Forms.player.secondstohms(seconds, thousandths)))
     End Sub
 End Class

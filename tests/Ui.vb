@@ -60,9 +60,10 @@ Module Ui
         m.Show()
         m.setplayerstatus("playstate", "stop")
         m.deleteall()
-        For Each item In {m.PreloadVideosWhenLoadedToolStripMenuItem, m.PlaylistModeToolStripMenuItem, m.ShowThousandthsOfSecondToolStripMenuItem}
+        For Each item In {m.PreloadVideosWhenLoadedToolStripMenuItem, m.PlaylistModeToolStripMenuItem, m.ShowThousandthsOfSecondToolStripMenuItem, m.StopOnLastImageToolStripMenuItem}
             item.Checked = False
         Next
+        Forms.player.lastframestop.Enabled = False
         Return m
     End Function
 
