@@ -16,10 +16,7 @@ Public Class Main
         StopOnLastImageToolStripMenuItem.Checked = My.Settings.stoponlastimage
         PlayerAlwaysOnTopToolStripMenuItem.Checked = My.Settings.playertopmost
         PlayerBorderToolStripMenuItem.Checked = My.Settings.playerborder
-        If My.Settings.remainingscreen Then
-            RemainingScreenToolStripMenuItem.Checked = True
-            remaining.Show()
-        End If
+        If My.Settings.remainingscreen Then RemainingScreenToolStripMenuItem.PerformClick()
     End Sub
 
     Private Sub AddVideosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddVideosToolStripMenuItem.Click
@@ -150,6 +147,7 @@ Public Class Main
         My.Settings.remainingscreen = RemainingScreenToolStripMenuItem.Checked
         If RemainingScreenToolStripMenuItem.Checked Then
             remaining.Show()
+            Label1_TextChanged(sender, e)
         Else
             remaining.Close()
         End If

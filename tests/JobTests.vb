@@ -21,7 +21,7 @@ Public Class JobTests
                 Dim output = Forms.player.AxWindowsMediaPlayer1
                 m.addfile(Clip("five", 5), Nothing, False)
                 m.ShowThousandthsOfSecondToolStripMenuItem.Checked = True
-                CType(m.TableLayoutPanel1.Controls(0).Controls(0), Button).PerformClick()
+                ClickFirstClip(m)
                 Assert.Equal("Ready", m.Label14.Text)
                 m.Button1.PerformClick()
                 Assert.True(WaitFor(Function() m.TrackBar2.Maximum = 5 AndAlso m.TrackBar2.Value >= 2))
@@ -55,7 +55,7 @@ Public Class JobTests
                 m.PreloadVideosWhenLoadedToolStripMenuItem.Checked = True
                 m.TemporaryBlackScreenToolStripMenuItem.Checked = True
                 m.addfile(Clip("five", 5), Nothing, False)
-                CType(m.TableLayoutPanel1.Controls(0).Controls(0), Button).PerformClick()
+                ClickFirstClip(m)
                 Assert.Equal("Loading", m.Label14.Text)
                 Assert.True(WaitFor(Function() m.Label14.Text = "Ready"))
                 Assert.Equal(0, output.Ctlcontrols.currentPosition)
@@ -72,7 +72,7 @@ Public Class JobTests
                 Dim output = Forms.player.AxWindowsMediaPlayer1
                 m.StopOnLastImageToolStripMenuItem.PerformClick()
                 m.addfile(Clip("last", 3), Nothing, False)
-                CType(m.TableLayoutPanel1.Controls(0).Controls(0), Button).PerformClick()
+                ClickFirstClip(m)
                 output.Ctlcontrols.currentPosition = 2.5
                 m.Button1.PerformClick()
                 Assert.True(WaitFor(Function() output.playState = WMPLib.WMPPlayState.wmppsPaused))
@@ -89,13 +89,13 @@ Public Class JobTests
                 m.addfile(first, Nothing, False)
                 m.addfile(Clip("second", 1), Nothing, False)
                 m.PlaylistModeToolStripMenuItem.Checked = True
-                CType(m.TableLayoutPanel1.Controls(0).Controls(0), Button).PerformClick()
+                ClickFirstClip(m)
                 m.Button1.PerformClick()
                 Assert.True(WaitFor(Function() output.URL.EndsWith("second.wav")))
                 Assert.Equal(0, output.Ctlcontrols.currentPosition)
 
                 m.PlaylistModeToolStripMenuItem.Checked = False
-                CType(m.TableLayoutPanel1.Controls(0).Controls(0), Button).PerformClick()
+                ClickFirstClip(m)
                 m.Button1.PerformClick()
                 Assert.True(WaitFor(Function() output.playState = WMPLib.WMPPlayState.wmppsStopped))
                 Assert.Equal(first, output.URL)

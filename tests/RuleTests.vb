@@ -8,7 +8,7 @@ Public Class RuleTests
                 Dim m = Fresh()
                 Dim output = Forms.player.AxWindowsMediaPlayer1
                 m.addfile(Clip("long", 70), Nothing, False)
-                CType(m.TableLayoutPanel1.Controls(0).Controls(0), Button).PerformClick()
+                ClickFirstClip(m)
                 For Each remainder In {(45, Color.Orange), (10, Color.Red), (61, Color.White), (60, Color.Orange), (30, Color.Red)}
                     output.Ctlcontrols.currentPosition = 70 - remainder.Item1
                     Assert.True(WaitFor(Function() m.Label1.ForeColor = remainder.Item2), remainder.ToString())

@@ -67,6 +67,10 @@ Module Ui
         Return m
     End Function
 
+    Sub ClickFirstClip(m As Main)
+        CType(m.TableLayoutPanel1.Controls(0).Controls(0), Button).PerformClick()
+    End Sub
+
     ''' <summary>
     ''' Writes a silent WAV file of the given length, the clip the tests play.
     ''' </summary>
