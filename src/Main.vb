@@ -30,8 +30,9 @@ Public Class Main
     End Sub
 
     Private Sub EditOrderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditOrderToolStripMenuItem.Click
-        Dim editor As New ordereditor
-        editor.ShowDialog(Me)
+        Using editor As New ordereditor
+            editor.ShowDialog(Me)
+        End Using
     End Sub
 
     ''' <summary>
