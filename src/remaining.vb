@@ -1,5 +1,5 @@
 ''' <summary>
-''' Text size in points, changed in steps of 2 by the arrow keys.
+''' Text size in pixels, in the label's own font and style, changed in steps of 2 by the arrow keys.
 ''' </summary>
 Public Class remaining
     Dim sizetext As Integer = 100
@@ -9,10 +9,10 @@ Public Class remaining
     Private Sub remaining_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Up Then
             sizetext += 2
-            Label1.Font = New Font("sans serif", sizetext)
+            Label1.Font = New Font(Label1.Font.FontFamily, sizetext, Label1.Font.Style, Label1.Font.Unit)
         ElseIf e.KeyCode = Keys.Down AndAlso sizetext > 2 Then
             sizetext -= 2
-            Label1.Font = New Font("sans serif", sizetext)
+            Label1.Font = New Font(Label1.Font.FontFamily, sizetext, Label1.Font.Style, Label1.Font.Unit)
         End If
     End Sub
 

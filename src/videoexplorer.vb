@@ -28,6 +28,12 @@ Public Class videoexplorer
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' A clip that can't be played is reported with its empty duration and passed over, as Playing does.
+    ''' </summary>
+    Private Sub AxWindowsMediaPlayer1_MediaError(sender As Object, e As AxWMPLib._WMPOCXEvents_MediaErrorEvent) Handles AxWindowsMediaPlayer1.MediaError
+        AxWindowsMediaPlayer1_PlayStateChange(sender, New AxWMPLib._WMPOCXEvents_PlayStateChangeEvent(3))
+    End Sub
     Private Sub delayplay_Tick(sender As Object, e As EventArgs) Handles delayplay.Tick
         delayplay.Enabled = False
         AxWindowsMediaPlayer1.Ctlcontrols.play()

@@ -21,6 +21,14 @@ End Namespace
 Namespace AxWMPLib
     Public Class _WMPOCXEvents_PlayStateChangeEvent
         Public newState As Integer
+
+        Public Sub New(newState As Integer)
+            Me.newState = newState
+        End Sub
+    End Class
+
+    Public Class _WMPOCXEvents_MediaErrorEvent
+        Public pMediaObject As Object
     End Class
 
     Public Class _WMPOCXEvents_MouseEvent
@@ -46,6 +54,7 @@ Namespace AxWMPLib
         Public duration As Double
         Public ReadOnly Property durationString As String
             Get
+                If duration = 0 Then Return ""
                 Dim t = TimeSpan.FromSeconds(Math.Round(duration))
                 Return If(t.TotalHours >= 1, Int(t.TotalHours) & t.ToString("\:mm\:ss"), t.ToString("mm\:ss"))
             End Get
@@ -106,11 +115,13 @@ Namespace AxWMPLib
         Public ReadOnly Property playState As WMPLib.WMPPlayState
 
         Public Event PlayStateChange(sender As Object, e As _WMPOCXEvents_PlayStateChangeEvent)
+        Public Event MediaError(sender As Object, e As _WMPOCXEvents_MediaErrorEvent)
         Public Event MouseDownEvent(sender As Object, e As _WMPOCXEvents_MouseDownEvent)
         Public Event MouseUpEvent(sender As Object, e As _WMPOCXEvents_MouseUpEvent)
         Public Event MouseMoveEvent(sender As Object, e As _WMPOCXEvents_MouseMoveEvent)
 
         Private _URL As String = ""
+        Private failed As Boolean
         Private ReadOnly pending As New Queue(Of WMPLib.WMPPlayState)
         Private WithEvents clock As New Timer With {.Interval = 10, .Enabled = True}
 
@@ -121,6 +132,7 @@ Namespace AxWMPLib
 
         ''' <summary>
         ''' Opens the file at position 0; Transitioning, then Playing or Ready, follow from the clock.
+        ''' A file that can't be read gets MediaError instead, and no Playing or Ready.
         ''' </summary>
         Public Property URL As String
             Get
@@ -131,13 +143,17 @@ Namespace AxWMPLib
                 Ctlcontrols.playing = False
                 Try
                     currentMedia.duration = TagLib.File.Create(value).Properties.Duration.TotalSeconds
+                    failed = False
                 Catch ex As Exception
                     currentMedia.duration = 0
+                    failed = True
                 End Try
                 Ctlcontrols.currentPosition = 0
                 pending.Clear()
                 Queue(WMPLib.WMPPlayState.wmppsTransitioning)
-                If settings.autoStart Then
+                If failed Then
+                    Return
+                ElseIf settings.autoStart Then
                     Ctlcontrols.play()
                 Else
                     Queue(WMPLib.WMPPlayState.wmppsReady)
@@ -160,12 +176,15 @@ Namespace AxWMPLib
         Private Sub Raise(state As WMPLib.WMPPlayState)
             If state = _playState Then Return
             _playState = state
-            RaiseEvent PlayStateChange(Me, New _WMPOCXEvents_PlayStateChangeEvent With {.newState = state})
+            RaiseEvent PlayStateChange(Me, New _WMPOCXEvents_PlayStateChangeEvent(state))
         End Sub
 
         Private Sub clock_Tick(sender As Object, e As EventArgs) Handles clock.Tick
             If pending.Count > 0 Then
                 Raise(pending.Dequeue())
+            ElseIf failed Then
+                failed = False
+                RaiseEvent MediaError(Me, New _WMPOCXEvents_MediaErrorEvent)
             ElseIf Ctlcontrols.playing AndAlso Ctlcontrols.currentPosition >= currentMedia.duration Then
                 Raise(WMPLib.WMPPlayState.wmppsMediaEnded)
                 Ctlcontrols.stop()
