@@ -28,11 +28,9 @@ Namespace AxWMPLib
     End Class
 
     Public Class _WMPOCXEvents_MediaErrorEvent
-        Public pMediaObject As Object
     End Class
 
     Public Class _WMPOCXEvents_MouseEvent
-        Public nButton, nShiftState As Short
         Public fX, fY As Integer
     End Class
     Public Class _WMPOCXEvents_MouseDownEvent
@@ -192,7 +190,7 @@ Namespace AxWMPLib
         End Sub
 
         Private Function Args(Of T As {_WMPOCXEvents_MouseEvent, New})(e As MouseEventArgs) As T
-            Return New T With {.nButton = CShort(CInt(e.Button) >> 20), .nShiftState = CShort(CInt(ModifierKeys) >> 16), .fX = e.X, .fY = e.Y}
+            Return New T With {.fX = e.X, .fY = e.Y}
         End Function
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
