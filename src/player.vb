@@ -28,16 +28,16 @@ Public Class player
             ' Remaining seconds set the colour. Above 60 is white, above 30 up to 60 is orange,
             ' above 0 up to 30 is red, and exactly 0 is white again. A negative remainder keeps
             ' the previous colour.
-            Dim monled = AxWindowsMediaPlayer1.currentMedia.duration - AxWindowsMediaPlayer1.Ctlcontrols.currentPosition
-            If monled > 60 Or monled = 0 Then
+            Dim remainingtime = AxWindowsMediaPlayer1.currentMedia.duration - AxWindowsMediaPlayer1.Ctlcontrols.currentPosition
+            If remainingtime > 60 Or remainingtime = 0 Then
                 'normal
                 Main.Label1.ForeColor = Color.White
             End If
-            If monled > 30 And monled <= 60 Then
+            If remainingtime > 30 And remainingtime <= 60 Then
                 'orange
                 Main.Label1.ForeColor = Color.Orange
             End If
-            If monled <= 30 And monled > 0 Then
+            If remainingtime <= 30 And remainingtime > 0 Then
                 'red
                 Main.Label1.ForeColor = Color.Red
             End If
