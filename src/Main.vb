@@ -130,7 +130,7 @@ Public Class Main
     Public Sub nextvideoplaylistmode(state As Integer)
         If Not PlaylistModeToolStripMenuItem.Checked Then Return
         Dim wmp = player.AxWindowsMediaPlayer1
-        If state = 1 Or (state = 2 And wmp.currentMedia.duration - wmp.Ctlcontrols.currentPosition < 0.1) Then
+        If state = WMPLib.WMPPlayState.wmppsStopped Or (state = WMPLib.WMPPlayState.wmppsPaused And wmp.currentMedia.duration - wmp.Ctlcontrols.currentPosition < 0.1) Then
             For i = 0 To TableLayoutPanel1.Controls.Count - 2
                 If TableLayoutPanel1.Controls(i).Controls(0).Tag = currentfile Then
                     loadclip(TableLayoutPanel1.Controls(i + 1).Controls(0).Tag)

@@ -92,13 +92,13 @@ Public Class player
         ' from TrackBar1 and uncovers the screen. The flag keeps each step from running twice.
         If Main.PreloadVideosWhenLoadedToolStripMenuItem.Checked Then
             'Preload mode : stuff to do when the load
-            If e.newState = 10 And preloadinginprogress = False Then
+            If e.newState = WMPLib.WMPPlayState.wmppsReady And preloadinginprogress = False Then
                 blackscreen(True)
                 AxWindowsMediaPlayer1.settings.volume = 0
                 delayedplay.Enabled = True
                 hidder.BringToFront()
                 preloadinginprogress = True
-            ElseIf e.newState = 3 And preloadinginprogress = True Then
+            ElseIf e.newState = WMPLib.WMPPlayState.wmppsPlaying And preloadinginprogress = True Then
                 AxWindowsMediaPlayer1.Ctlcontrols.stop()
                 Main.AxWindowsMediaPlayer1.Ctlcontrols.stop()
                 AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = 0
@@ -113,7 +113,7 @@ Public Class player
         End If
         ' Stopped (1) and Paused (2) advance the playlist only outside preload, so the stop issued
         ' during preload does not move to the next clip.
-        If (e.newState = 1 Or e.newState = 2) And preloadinginprogress = False Then
+        If (e.newState = WMPLib.WMPPlayState.wmppsStopped Or e.newState = WMPLib.WMPPlayState.wmppsPaused) And preloadinginprogress = False Then
             Main.nextvideoplaylistmode(e.newState)
         End If
     End Sub

@@ -14,7 +14,7 @@ Public Class videoexplorer
     ''' delayplay starts 500 ms later. After the last clip the player stops and the window closes.
     ''' </summary>
     Private Sub AxWindowsMediaPlayer1_PlayStateChange(sender As Object, e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles AxWindowsMediaPlayer1.PlayStateChange
-        If e.newState = 3 Then
+        If e.newState = WMPLib.WMPPlayState.wmppsPlaying Then
             Dim duration As String = AxWindowsMediaPlayer1.currentMedia.durationString
             Main.displayduration(videotolook(0), duration)
             videotolook.RemoveAt(0)
@@ -32,7 +32,7 @@ Public Class videoexplorer
     ''' A clip that can't be played is reported with its empty duration and passed over, as Playing does.
     ''' </summary>
     Private Sub AxWindowsMediaPlayer1_MediaError(sender As Object, e As AxWMPLib._WMPOCXEvents_MediaErrorEvent) Handles AxWindowsMediaPlayer1.MediaError
-        AxWindowsMediaPlayer1_PlayStateChange(sender, New AxWMPLib._WMPOCXEvents_PlayStateChangeEvent(3))
+        AxWindowsMediaPlayer1_PlayStateChange(sender, New AxWMPLib._WMPOCXEvents_PlayStateChangeEvent(WMPLib.WMPPlayState.wmppsPlaying))
     End Sub
     Private Sub delayplay_Tick(sender As Object, e As EventArgs) Handles delayplay.Tick
         delayplay.Enabled = False
