@@ -52,14 +52,13 @@ Public Class player
         Dim sign As Boolean = input < 0
         input = Math.Abs(input)
         'hours
-        Dim seconds = input
-        Dim hours As Integer = Int(seconds / 3600)
-        Dim minutes As Integer = Int(seconds / 60) - (hours * 60)
-        Dim seconds2 As Integer = Int(seconds) - (minutes * 60) - (hours * 3600)
-        Dim thousandths As Integer = Int((seconds - Int(seconds)) * 1000)
+        Dim hours As Integer = Int(input / 3600)
+        Dim minutes As Integer = Int(input / 60) - (hours * 60)
+        Dim seconds As Integer = Int(input) - (minutes * 60) - (hours * 3600)
+        Dim thousandths As Integer = Int((input - Int(input)) * 1000)
         Dim output As String = ""
         If sign Then output = "-"
-        output += textlength(hours, 2) + ":" + textlength(minutes, 2) + ":" + textlength(seconds2, 2) + IIf(showthousandths, ":" & textlength(thousandths, 3), "")
+        output += textlength(hours, 2) + ":" + textlength(minutes, 2) + ":" + textlength(seconds, 2) + IIf(showthousandths, ":" & textlength(thousandths, 3), "")
         Return output
     End Function
 
