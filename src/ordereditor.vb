@@ -48,12 +48,12 @@ Public Class ordereditor
         edited = True
         ' Copied in reverse so the lowest item moves first. Top-down, A and B at 0 and 1 would end
         ' as A and B again.
-        Dim a As New List(Of ListViewItem)
+        Dim reversed As New List(Of ListViewItem)
         For Each itm As ListViewItem In ListView1.SelectedItems
-            a.Insert(0, itm)
+            reversed.Insert(0, itm)
         Next
 
-        For Each itm As ListViewItem In a
+        For Each itm As ListViewItem In reversed
             If itm.Index < ListView1.Items.Count - 1 Then
                 Dim i As Integer = itm.Index
                 ListView1.Items.Remove(itm)
@@ -80,7 +80,7 @@ Public Class ordereditor
             ' The main grid is rebuilt in list order.
             Main.deleteall()
             For Each itm As ListViewItem In ListView1.Items
-                Main.addfile(CStr(itm.Tag), Nothing, False)
+                Main.addfile(itm.Tag, Nothing, False)
             Next
             edited = False
         End If
@@ -90,9 +90,9 @@ Public Class ordereditor
     Sub refreshgroups()
         ListView1.Groups.Clear()
         For i As Double = 0 To Int((ListView1.Items.Count - 1) / 5)
-            Dim a As New ListViewGroup
-            a.Header = "Line " & i + 1
-            ListView1.Groups.Add(a)
+            Dim group As New ListViewGroup
+            group.Header = "Line " & i + 1
+            ListView1.Groups.Add(group)
         Next
 
         For Each itm As ListViewItem In ListView1.Items
