@@ -15,8 +15,7 @@ Public Class videoexplorer
     ''' </summary>
     Private Sub AxWindowsMediaPlayer1_PlayStateChange(sender As Object, e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles AxWindowsMediaPlayer1.PlayStateChange
         If e.newState = WMPLib.WMPPlayState.wmppsPlaying Then
-            Dim duration As String = AxWindowsMediaPlayer1.currentMedia.durationString
-            Main.displayduration(videotolook(0), duration)
+            Main.displayduration(videotolook(0), AxWindowsMediaPlayer1.currentMedia.durationString)
             videotolook.RemoveAt(0)
             If videotolook.Count > 0 Then
                 AxWindowsMediaPlayer1.settings.autoStart = True
